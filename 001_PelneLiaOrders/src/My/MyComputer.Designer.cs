@@ -1,0 +1,16 @@
+namespace PelneLia.Orders.My {
+    using System.Diagnostics;
+    using System.CodeDom.Compiler;
+    using System.ComponentModel;
+
+    using Microsoft.VisualBasic.CompilerServices;
+
+    [EditorBrowsable(EditorBrowsableState.Never),GeneratedCode("MyTemplate", "8.0.0.0")]
+    internal class MyComputer : Microsoft.VisualBasic.Devices.Computer {
+        [DebuggerHidden]
+        [EditorBrowsable(EditorBrowsableState.Never)]
+        public MyComputer() : 
+                base() {
+        }
+    }
+}
