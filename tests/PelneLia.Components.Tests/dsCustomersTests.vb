@@ -58,33 +58,18 @@ Public Class dsCustomersTests
     
     <Fact()>  _
     Public Sub WriteXmlWithSchemaReadsBackIntoANewDataSet()
-        Dim stream As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
-        WithCustomer().WriteXml(stream, Global.System.Data.XmlWriteMode.WriteSchema)
-        stream.Position = 0
-        Dim copy As dsCustomers = New dsCustomers()
-        copy.ReadXml(stream)
-        AssertHoldsCustomer(copy)
+        AssertHoldsCustomer(DataSetCopies.ThroughWriteXml(WithCustomer()))
     End Sub
     
     <Fact()>  _
     Public Sub XmlSerializerGivesBackATypedDataSet()
-        Dim serializer As Global.System.Xml.Serialization.XmlSerializer = New Global.System.Xml.Serialization.XmlSerializer(GetType(dsCustomers))
-        Dim writer As Global.System.IO.StringWriter = New Global.System.IO.StringWriter()
-        serializer.Serialize(writer, WithCustomer())
-        AssertHoldsCustomer(serializer.Deserialize(New Global.System.IO.StringReader(writer.ToString)))
+        AssertHoldsCustomer(DataSetCopies.ThroughXmlSerializer(WithCustomer()))
     End Sub
     
     <Fact()>  _
     Public Sub BinarySerializationGivesBackATypedDataSetInEitherRemotingFormat()
-        For Each format As Global.System.Data.SerializationFormat In New Global.System.Data.SerializationFormat() {Global.System.Data.SerializationFormat.Binary, Global.System.Data.SerializationFormat.Xml}
-            Dim ds As dsCustomers = WithCustomer()
-            ds.RemotingFormat = format
-            Dim formatter As Global.System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New Global.System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-            Dim stream As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
-            formatter.Serialize(stream, ds)
-            stream.Position = 0
-            AssertHoldsCustomer(formatter.Deserialize(stream))
-        Next
+        AssertHoldsCustomer(DataSetCopies.ThroughBinaryFormatter(WithCustomer(), Global.System.Data.SerializationFormat.Binary))
+        AssertHoldsCustomer(DataSetCopies.ThroughBinaryFormatter(WithCustomer(), Global.System.Data.SerializationFormat.Xml))
     End Sub
     
     <Fact()>  _

@@ -56,33 +56,18 @@ Public Class dsOrdersTests
     
     <Fact()>  _
     Public Sub WriteXmlWithSchemaReadsBackIntoANewDataSet()
-        Dim stream As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
-        WithOrder().WriteXml(stream, Global.System.Data.XmlWriteMode.WriteSchema)
-        stream.Position = 0
-        Dim copy As dsOrders = New dsOrders()
-        copy.ReadXml(stream)
-        AssertHoldsOrder(copy)
+        AssertHoldsOrder(DataSetCopies.ThroughWriteXml(WithOrder()))
     End Sub
     
     <Fact()>  _
     Public Sub XmlSerializerGivesBackATypedDataSet()
-        Dim serializer As Global.System.Xml.Serialization.XmlSerializer = New Global.System.Xml.Serialization.XmlSerializer(GetType(dsOrders))
-        Dim writer As Global.System.IO.StringWriter = New Global.System.IO.StringWriter()
-        serializer.Serialize(writer, WithOrder())
-        AssertHoldsOrder(serializer.Deserialize(New Global.System.IO.StringReader(writer.ToString)))
+        AssertHoldsOrder(DataSetCopies.ThroughXmlSerializer(WithOrder()))
     End Sub
     
     <Fact()>  _
     Public Sub BinarySerializationGivesBackATypedDataSetInEitherRemotingFormat()
-        For Each format As Global.System.Data.SerializationFormat In New Global.System.Data.SerializationFormat() {Global.System.Data.SerializationFormat.Binary, Global.System.Data.SerializationFormat.Xml}
-            Dim ds As dsOrders = WithOrder()
-            ds.RemotingFormat = format
-            Dim formatter As Global.System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New Global.System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-            Dim stream As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
-            formatter.Serialize(stream, ds)
-            stream.Position = 0
-            AssertHoldsOrder(formatter.Deserialize(stream))
-        Next
+        AssertHoldsOrder(DataSetCopies.ThroughBinaryFormatter(WithOrder(), Global.System.Data.SerializationFormat.Binary))
+        AssertHoldsOrder(DataSetCopies.ThroughBinaryFormatter(WithOrder(), Global.System.Data.SerializationFormat.Xml))
     End Sub
     
     <Fact()>  _
