@@ -1,7 +1,7 @@
 ''' <summary>
-''' Plays the host's part: opens the order window of the order ID it is given, opens the customer
-''' window when the order window asks for a customer, and writes a requested product to standard
-''' output. It ends when the order window is closed.
+''' Plays the host's part: opens the order window of the order ID it is given (an empty one when it
+''' is given none), opens the customer window when the order window asks for a customer, and writes
+''' a requested product to standard output. It ends when the order window is closed.
 ''' </summary>
 Module Host
 
@@ -9,7 +9,9 @@ Module Host
 
     Sub Main(ByVal args() As String)
         orderDetails = New PelneLia.Orders.Interop.OrderDetails()
-        orderDetails.Initialize(args(0))
+        If args.Length > 0 Then
+            orderDetails.Initialize(args(0))
+        End If
         System.Windows.Forms.Application.Run(orderDetails.FormInstance)
     End Sub
 
