@@ -14,28 +14,24 @@ namespace Microsoft.InteropFormTools {
     /// </summary>
     public class InteropFormProxyBase {
 
-        private Form registeredForm;
-
         /// <summary>
         /// The form that the proxy exposes; the host shows it.
         /// </summary>
         public Form FormInstance { get; protected set; }
 
         /// <summary>
-        /// Takes the current FormInstance on and hooks the proxy's events to it.
+        /// Hooks the proxy's events to the current FormInstance.
         /// </summary>
         protected void RegisterFormInstance() {
-            registeredForm = FormInstance;
             HookCustomEvents();
         }
 
         /// <summary>
-        /// Lets go of the registered form, which is about to be replaced, and disposes it.
+        /// Disposes the current FormInstance, which is about to be replaced.
         /// </summary>
         protected void UnregisterFormInstance() {
-            if (registeredForm != null) {
-                registeredForm.Dispose();
-                registeredForm = null;
+            if (FormInstance != null) {
+                FormInstance.Dispose();
             }
         }
 
