@@ -23,7 +23,7 @@ namespace PelneLia.Orders.Interop {
 
         public OrderDetails() {
             // Parameterless construction gives the host a form before Initialize picks an order.
-            FormInstance = (System.Windows.Forms.Form)new PelneLia.Orders.OrderDetails();
+            FormInstance = new PelneLia.Orders.OrderDetails();
             RegisterFormInstance();
         }
 
@@ -107,7 +107,7 @@ namespace PelneLia.Orders.Interop {
             // tracking a form it no longer exposes.
             UnregisterFormInstance();
             // A new form is built for the order instead of reusing the current one.
-            FormInstance = (System.Windows.Forms.Form)new PelneLia.Orders.OrderDetails(orderID);
+            FormInstance = new PelneLia.Orders.OrderDetails(orderID);
             RegisterFormInstance();
         }
         
