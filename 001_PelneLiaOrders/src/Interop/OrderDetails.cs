@@ -1,8 +1,6 @@
 namespace PelneLia.Orders.Interop {
     using Microsoft.InteropFormTools;
     using System.Runtime.InteropServices;
-    using FormsDesign = System.Windows.Forms.Design;
-    using System.Diagnostics;
     
     /// <summary>
     /// COM proxy exposing the order details form to the host; events reach the host through the

@@ -1,5 +1,4 @@
 using System.Diagnostics;
-using System.Windows.Forms;
 using System.Runtime.InteropServices;
 using Microsoft.InteropFormTools;
 
